@@ -98,7 +98,7 @@ Public Class memoForm
             memoNewForm.FromCombo.Items.Add(User0(i).userNum0 & " - " & User0(i).username0) ' Add Initial Items to the combo box.
             memoNewForm.toCombo.Items.Add(User0(i).userNum0 & " - " & User0(i).username0)
         Next
-        loadone("PinSetup" & computer & ".fil", 0, 1, 26, pinsetupln)
+        loadone("pinSetup" & computer & ".fil", 0, 1, 26, pinsetupln)
         ' With no default user saved, user "01" is used. That user sits at combo index 0.
         If Val(pinSetup0.user0) < 1 Then pinSetup0.user0 = "01"
         salesCombo.SelectedIndex = Val(pinSetup0.user0) - 1
