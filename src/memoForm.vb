@@ -229,7 +229,7 @@ Public Class memoForm
         If H = -1 Then Beep() : MsgBox("Select a place in the list to change First.") : Exit Sub
         Rub = BCaseF(InputBox(" Type in Sales Person's Name in < 14 characters ", _
                               "Change Sales person", User0(H + 1).username0))
-        If Rub <> "" Then
+        If Trim(Rub) <> "" Then
             User0(H + 1).username0 = Rub
             Rub = BCaseF(InputBox(" Type in Sales Person's Email Address in < 50 characters ", _
                                   "Change Sales person Email", User0(H + 1).userEmail0))
