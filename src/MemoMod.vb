@@ -635,7 +635,12 @@ L0:
         Exit Sub
 L0:
         On Error Resume Next
-        MsgBox("HELP FILES COULD NOT LOAD " & Rub)
+        ' Where the shell opens no documents, as under Mono, xdg-open opens an existing page.
+        If IO.File.Exists(Rub) And Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & Rub.Replace("\", "/") & """")
+        Else
+            MsgBox("HELP FILES COULD NOT LOAD " & Rub)
+        End If
     End Sub
 
     Public Sub loadprogram(ByVal program As String)
