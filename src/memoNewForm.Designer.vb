@@ -193,7 +193,7 @@ Partial Class memoNewForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(186, Byte), Integer), CType(CType(214, Byte), Integer), CType(CType(184, Byte), Integer))
         Me.CancelButton = Me.CancelBut
-        Me.ClientSize = New System.Drawing.Size(584, 392)
+        Me.ClientSize = New System.Drawing.Size(584, 420)
         Me.ControlBox = False
         Me.Controls.Add(Me.CancelBut)
         Me.Controls.Add(Me.SendBut)

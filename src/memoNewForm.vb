@@ -30,10 +30,11 @@ Public Class memoNewForm
         memorec0.From0 = Format(FromCombo.SelectedIndex + 1, "00")
         memorec0.memotype0 = typeCombo.SelectedIndex.ToString
         memorec0.urgent0 = urgentCombo.SelectedIndex.ToString
-        memorec0.Account0 = accountBox.Text
-        memorec0.description0 = memoBox.Text
-        memorec0.email0 = emailbox.Text
-        memorec0.spare0 = ""
+        ' A trailing space keeps blank fields blank: an empty fixed string is written as NULs.
+        memorec0.Account0 = accountBox.Text & " "
+        memorec0.description0 = memoBox.Text & " "
+        memorec0.email0 = emailbox.Text & " "
+        memorec0.spare0 = " "
         FindEmptyMemoRecAndSave("memo-" & (toCombo.SelectedIndex + 1).ToString & ".fil", 0, 0, memoLn)
         CancelBut_Click(Nothing, Nothing)
     End Sub

@@ -70,6 +70,8 @@ Module Office
         For Each memoFile As String In IO.Directory.GetFiles(Folder, "memo-*.fil")
             IO.File.Delete(memoFile)
         Next
+        loadone("pinSetup" & computer & ".fil", 0, 1, 26, pinsetupln)
+        loadone("MuSetup" & computer & ".fil", 0, 1, 7, compsetupln)
         find = ""
         Tagread = 1
         sort = 1
@@ -87,10 +89,10 @@ Module Office
     End Sub
 
     ''' <summary>Saves a memo from user from into user toUser's memo file, as the new-memo screen does.</summary>
-    Public Sub Send(ByVal toUser As Integer, ByVal from As Integer, ByVal text As String, Optional ByVal urgent As String = "1", Optional ByVal day As String = "15")
+    Public Sub Send(ByVal toUser As Integer, ByVal from As Integer, ByVal text As String, Optional ByVal urgent As String = "1", Optional ByVal day As String = "15", Optional ByVal email As String = "")
         memorec0 = New MemoRec With {.memotag0 = "0", .read0 = "0", .day0 = day, .Month0 = "12", .year0 = "2026", .time0 = "09:30",
                                      .From0 = Format(from, "00"), .memotype0 = "1", .urgent0 = urgent, .Account0 = "AC1",
-                                     .description0 = text, .email0 = "", .spare0 = ""}
+                                     .description0 = text, .email0 = email & " ", .spare0 = " "}
         FindEmptyMemoRecAndSave("memo-" & toUser & ".fil", 0, 0, memoLn)
     End Sub
 
@@ -105,6 +107,12 @@ Module Office
         target.GetType().GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public,
                                    Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
         Application.DoEvents()
+    End Sub
+
+    ''' <summary>Gives the main screen the X input focus, which sent keys need on a display with no window manager.</summary>
+    Public Sub HoldInputFocus()
+        Process.Start("xdotool", "windowfocus --sync " & Main.Handle.ToInt64()).WaitForExit()
+        Settle()
     End Sub
 
     ''' <summary>Lets the detail panel's timer fill the panel for the focused memo.</summary>
@@ -131,7 +139,7 @@ Module Office
                                    For Each shown As Form In Application.OpenForms.Cast(Of Form).ToList()
                                        If shown.Modal AndAlso shown.Visible AndAlso shown IsNot pressed Then
                                            Dim answer As String() = waiting.Dequeue().Split("|"c)
-                                           If answer.Length > 1 Then All(shown).OfType(Of TextBox).First().Text = answer(1)
+                                           If answer.Length > 1 Then All(shown).OfType(Of TextBox).OrderByDescending(Function(b) b.Width * b.Height).First().Text = answer(1)
                                            pressed = shown
                                            All(shown).OfType(Of Button).First(Function(b) b.Text.Replace("&", "").Trim().StartsWith(answer(0), StringComparison.OrdinalIgnoreCase)).PerformClick()
                                            Exit For
