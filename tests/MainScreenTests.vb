@@ -178,4 +178,26 @@ Public Class MainScreenTests
                 Assert.Equal(2, memoendi)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ScrollButtonsShowTopAndBottomWhenTallAndAHoldEndsOnRelease()
+        Run(Sub()
+                Send(1, 2, "memo")
+                Reload()
+                Assert.False(Main.PTopBut.Visible)
+                Main.tmaxbut.PerformClick()
+                Assert.True(Main.PTopBut.Visible And Main.PBotBut.Visible)
+                Dim release As New Timer With {.Interval = 700}
+                AddHandler release.Tick, Sub()
+                                             release.Stop()
+                                             Raise(Main.DnBut, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                                         End Sub
+                release.Start()
+                Raise(Main.DnBut, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                Assert.Equal(0, keyrept)
+                Assert.True(Main.Timer1.Enabled)
+                Main.tmaxbut.PerformClick()
+                Assert.False(Main.PTopBut.Visible)
+            End Sub)
+    End Sub
 End Class

@@ -109,12 +109,6 @@ Module Office
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Gives the main screen the X input focus, which sent keys need on a display with no window manager.</summary>
-    Public Sub HoldInputFocus()
-        Process.Start("xdotool", "windowfocus --sync " & Main.Handle.ToInt64()).WaitForExit()
-        Settle()
-    End Sub
-
     ''' <summary>Lets the detail panel's timer fill the panel for the focused memo.</summary>
     Public Sub Settle()
         Dim until As Date = Now.AddMilliseconds(600)
