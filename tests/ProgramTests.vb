@@ -15,15 +15,22 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub DoneExitEndsTheProgram()
-        Dim exe As String = GetType(memoForm).Assembly.Location
-        Run(Sub() Assert.NotNull(exe))
+        Dim exe As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MemoMail.exe")
+        Run(Sub() Assert.True(IO.File.Exists(exe)))
         Dim start As New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False, .WorkingDirectory = Folder}
         start.EnvironmentVariables("MONO_IOMAP") = "all"
         Using program As Process = Process.Start(start)
             Try
-                Using user As Process = Process.Start("xdotool", "search --sync --name ""Memo Mail - Memo Office"" mousemove --sync --window %1 300 120 click 1 sleep 0.5 key alt+x")
-                    Assert.True(user.WaitForExit(30000))
-                End Using
+                Dim window As String = ""
+                For tries As Integer = 1 To 60
+                    window = Xdo("search --name ""Memo Mail - Memo Office""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).LastOrDefault()
+                    If window IsNot Nothing Then Exit For
+                    Threading.Thread.Sleep(500)
+                Next
+                Threading.Thread.Sleep(2000)
+                Xdo("mousemove --sync --window " & window & " 300 120 click 1")
+                Threading.Thread.Sleep(500)
+                Xdo("key alt+x")
                 Assert.True(program.WaitForExit(15000))
                 Assert.Equal(0, program.ExitCode)
             Finally
@@ -31,4 +38,12 @@ Public Class ProgramTests
             End Try
         End Using
     End Sub
+
+    Private Function Xdo(ByVal args As String) As String
+        Using xdotool As Process = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim output As String = xdotool.StandardOutput.ReadToEnd()
+            xdotool.WaitForExit()
+            Return output
+        End Using
+    End Function
 End Class
