@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Borderless pop-up whose back colour equals its TransparencyKey, so only the visible panel shows.
-''' Both panels start hidden and fill the form, so the caller shows one of them and, after Close,
+''' Both panels start hidden and fill the form, so the caller shows one of them and, after Hide,
 ''' reads k (1 print, 2 choose printer, 3 export, 4 email, 0 exit), p (1 condensed, 0 not) and i
 ''' (format 1 to 5, or 0 for exit).
 ''' </summary>
@@ -15,6 +15,8 @@ Public Class utilform
         If Not Visible Then
             condPrintbut.Visible = False
             emailbut.Visible = False
+            ' Hide alone does not end ShowDialog under Mono; a dialog result does.
+            If Modal Then DialogResult = DialogResult.OK
         End If
         SetTopLevel(True)
     End Sub
@@ -37,7 +39,7 @@ Public Class utilform
     Private Sub Printbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Printbut.Click
         p = 0
         k = 1
-        Close()
+        Hide()
         formatPanel.Visible = False
         PrintPanel.Visible = False
     End Sub
@@ -45,7 +47,7 @@ Public Class utilform
     Private Sub Printtobut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Printtobut.Click
         p = 0
         k = 2
-        Close()
+        Hide()
         formatPanel.Visible = False
         PrintPanel.Visible = False
     End Sub
@@ -62,7 +64,7 @@ Public Class utilform
                 p = 0
             End If
         End If
-        Close()
+        Hide()
         formatPanel.Visible = False
         PrintPanel.Visible = False
     End Sub
@@ -72,49 +74,49 @@ Public Class utilform
     ''' </summary>
     Private Sub PExitbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PExitbut.Click
         k = 0
-        Close()
+        Hide()
         formatPanel.Visible = False
         PrintPanel.Visible = False
     End Sub
 
     Private Sub fExitbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fExitbut.Click
         i = 0
-        Close()
+        Hide()
         formatPanel.Visible = False
         PrintPanel.Visible = False
     End Sub
 
     Private Sub pdfbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pdfbut.Click
         i = 1
-        Close()
+        Hide()
         formatPanel.Visible = False
         PrintPanel.Visible = False
     End Sub
 
     Private Sub Htmlbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Htmlbut.Click
         i = 2
-        Close()
+        Hide()
         formatPanel.Visible = False
         PrintPanel.Visible = False
     End Sub
 
     Private Sub DocBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DocBut.Click
         i = 3
-        Close()
+        Hide()
         formatPanel.Visible = False
         PrintPanel.Visible = False
     End Sub
 
     Private Sub Jpegbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Jpegbut.Click
         i = 4
-        Close()
+        Hide()
         formatPanel.Visible = False
         PrintPanel.Visible = False
     End Sub
 
     Private Sub EXCELbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EXCELbut.Click
         i = 5
-        Close()
+        Hide()
         formatPanel.Visible = False
         PrintPanel.Visible = False
     End Sub
@@ -129,7 +131,7 @@ Public Class utilform
     Private Sub condPrintbut_Click(sender As System.Object, e As System.EventArgs) Handles condPrintbut.Click
         p = 1
         k = 1
-        Close()
+        Hide()
         formatPanel.Visible = False
         PrintPanel.Visible = False
 
@@ -160,7 +162,7 @@ Public Class utilform
     Private Sub emailbut_Click(sender As System.Object, e As System.EventArgs) Handles emailbut.Click
         p = 0
         k = 4
-        Close()
+        Hide()
         formatPanel.Visible = False
         PrintPanel.Visible = False
 

@@ -21,11 +21,15 @@ Public Class EmailTests
         Return IO.Directory.GetFiles(IO.Path.Combine(box, "new")).Select(Function(f) IO.File.ReadAllText(f)).ToArray()
     End Function
 
+    Private Sub OneMemoWithEmail()
+        Send(1, 2, "Email this text", email:="dest@localhost")
+        Reload()
+    End Sub
+
     <Fact>
     Public Sub SmtpSendsTheMemoWithLetterheadAndACopyAndCancelSendsNothing()
         Run(Sub()
-                Send(1, 2, "Email this text", email:="dest@localhost")
-                Reload()
+                OneMemoWithEmail()
                 pinSetup0.port0 = "825"
                 CompSetup0.copyemail0 = "1"
                 Dim cancelled As String() = Received("825", Sub() Answering({"Cancel"}, Sub() Main.emailbut.PerformClick()))
@@ -46,8 +50,7 @@ Public Class EmailTests
     <Fact>
     Public Sub UnreachableServerShowsTheErrorAndTheDialogComesBackWithTheText()
         Run(Sub()
-                Send(1, 2, "Email this text", email:="dest@localhost")
-                Reload()
+                OneMemoWithEmail()
                 pinSetup0.port0 = "826"
                 Answering({"Send|typed again", "OK", "Cancel"}, Sub() Main.emailbut.PerformClick())
                 Assert.Equal("typed again", Mail.MessageTxt.Text)
@@ -59,8 +62,7 @@ Public Class EmailTests
     <Fact>
     Public Sub OutlookReceivesTheLetterheadAndTheMemoText()
         Run(Sub()
-                Send(1, 2, "Email this text", email:="dest@localhost")
-                Reload()
+                OneMemoWithEmail()
                 pinSetup0.useOutlook0 = "1"
                 Main.emailbut.PerformClick()
                 Dim mail As String = IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.Combine(Folder, "outlook-outbox")).Single())
