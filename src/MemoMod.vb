@@ -604,7 +604,7 @@ L0:
         sw.Start()
         Do While sw.Elapsed.Milliseconds < 500
             Application.DoEvents()
-            If keyrept = 0 Then Exit Sub
+            If keyrept = 0 Then Exit Do
         Loop
         sw.Reset()
         Application.DoEvents()

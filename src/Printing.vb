@@ -49,10 +49,12 @@ Friend Module Printing
             Else
                 ' For anything other than PrintPageEventArgs, text is measured on a screen
                 ' control's graphics rather than PrintArgs.Graphics.
-                Dim ctrl = New Control
-                PrintArgs.Graphics.DrawString(rub, mfont, mBrush, (x + alinex) - ctrl.CreateGraphics().MeasureString(rub, mfont).Width, y + aliney)
+                Dim ctrl = New Control, g = ctrl.CreateGraphics()
+                PrintArgs.Graphics.DrawString(rub, mfont, mBrush, (x + alinex) - g.MeasureString(rub, mfont).Width, y + aliney)
+                g.Dispose() : ctrl.Dispose()
             End If
         End If
+        mBrush.Dispose() : mfont.Dispose()
         Return
 errtrap:    MsgBox("An error printing text happened, It may be a font is missing - " & PFontName)
 
@@ -75,6 +77,7 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
         If ShadowOffset > 0 Then
             mbrush = New SolidBrush(Color.Silver)
             PrintArgs.Graphics.FillRectangle(mbrush, x + ShadowOffset + alinex, y + ShadowOffset + aliney, width, height)
+            mbrush.Dispose()
         End If
 
         Select Case FillStyle
@@ -98,9 +101,11 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
                 mbrush = New SolidBrush(Color.White)
         End Select
         PrintArgs.Graphics.FillRectangle(mbrush, x + alinex, y + aliney, width, height)
+        mbrush.Dispose()
 
         mPen = New Pen(PForeColor, PDrawWidth)
         PrintArgs.Graphics.DrawRectangle(mPen, x + alinex, y + aliney, width, height)
+        mPen.Dispose()
 
 
     End Sub
@@ -112,12 +117,14 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
         mPen.DashPattern = New Single() {10, 5}
         mPen.DashStyle = System.Drawing.Drawing2D.DashStyle.Custom
         PrintArgs.Graphics.DrawLine(mPen, x + alinex, y + aliney, x2 + alinex, y2 + aliney)
+        mPen.Dispose()
     End Sub
 
     Public Sub PrintLine(ByRef PrintArgs As Object, ByVal x As Integer, ByVal y As Integer, _
                ByVal x2 As Integer, ByVal y2 As Integer)
         Dim mPen As New Pen(PForeColor, PDrawWidth)
         PrintArgs.Graphics.DrawLine(mPen, x + alinex, y + aliney, x2 + alinex, y2 + aliney)
+        mPen.Dispose()
     End Sub
 
     ''' <summary>
@@ -125,13 +132,15 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
     ''' </summary>
     Public Function TextWidth(ByRef PrintArgs As Object, ByRef rub As String) As Single
 
-        Dim mfont As New Font(PFontName, PFontSize)
-        If TypeOf PrintArgs Is PrintPageEventArgs Then
-            Return PrintArgs.Graphics.MeasureString(rub, mfont).Width
-        Else
-            Dim ctrl = New Control
-            Return ctrl.CreateGraphics().MeasureString(rub, mfont).Width
-        End If
+        Using mfont As New Font(PFontName, PFontSize)
+            If TypeOf PrintArgs Is PrintPageEventArgs Then
+                Return PrintArgs.Graphics.MeasureString(rub, mfont).Width
+            Else
+                Using ctrl = New Control, g = ctrl.CreateGraphics()
+                    Return g.MeasureString(rub, mfont).Width
+                End Using
+            End If
+        End Using
     End Function
 
     ''' <summary>
@@ -203,7 +212,7 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
 
         While linecount <> lines And j < Len(rub)
             line = ""
-            linewidth = j
+            linewidth = -1
             For i = j To Len(rub)
                 If TextWidth(PrintArgs, line) < ln - 5 Then
                     line = line & Mid(rub, i, 1)
@@ -216,16 +225,16 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
                         Exit For
                     End If
                 Else
-                    If Mid(rub, i + 1, 1) = " " Then
+                    If Mid(rub, i, 1) = " " Then
                         linewidth = i - j
                     End If
                     T += H
                     Exit For
                 End If
             Next i
-            ' A linewidth still equal to j is taken to mean no space was found, so the whole piece
-            ' is printed, hyphenated unless it ends in a space.
-            If linewidth = j Then
+            ' A linewidth still -1 means no space was found, so the whole piece is printed,
+            ' hyphenated unless it ends in a space.
+            If linewidth = -1 Then
                 linewidth = Len(line) - 1
                 If Right(line, 1) = " " Then
                     T += H
@@ -247,13 +256,15 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
 
     Public Function TextHeight(ByRef PrintArgs As Object, ByRef rub As String) As Single
 
-        Dim mfont As New Font(PFontName, PFontSize)
-        If TypeOf PrintArgs Is PrintPageEventArgs Then
-            Return PrintArgs.Graphics.MeasureString(rub, mfont).Height
-        Else
-            Dim ctrl = New Control
-            Return ctrl.CreateGraphics().MeasureString(rub, mfont).Height
-        End If
+        Using mfont As New Font(PFontName, PFontSize)
+            If TypeOf PrintArgs Is PrintPageEventArgs Then
+                Return PrintArgs.Graphics.MeasureString(rub, mfont).Height
+            Else
+                Using ctrl = New Control, g = ctrl.CreateGraphics()
+                    Return g.MeasureString(rub, mfont).Height
+                End Using
+            End If
+        End Using
     End Function
 
     ''' <summary>

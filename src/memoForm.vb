@@ -233,7 +233,7 @@ Public Class memoForm
             User0(H + 1).username0 = Rub
             Rub = BCaseF(InputBox(" Type in Sales Person's Email Address in < 50 characters ", _
                                   "Change Sales person Email", User0(H + 1).userEmail0))
-            User0(H + 1).userEmail0 = Rub
+            If Trim(Rub) <> "" Then User0(H + 1).userEmail0 = Rub
             salesCombo.Items(H) = User0(H + 1).userNum0 & " - " & User0(H + 1).username0
             memoNewForm.FromCombo.Items(H) = User0(H + 1).userNum0 & " - " & User0(H + 1).username0
             memoNewForm.toCombo.Items(H) = User0(H + 1).userNum0 & " - " & User0(H + 1).username0
@@ -768,6 +768,7 @@ L0:
         memolist.Focus()
         Exit Sub
 L0:
+        pageNum = 0       ' No more pages
         MsgBox(" Error in document " & Str(Err.Number) & Err.Description)
     End Sub
     Private Sub printBut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles printBut.Click

@@ -196,6 +196,11 @@ Public Class MainScreenTests
                 Raise(Main.DnBut, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                 Assert.Equal(0, keyrept)
                 Assert.True(Main.Timer1.Enabled)
+                ' A release within the first 500 ms still turns the list's timer back on.
+                release.Interval = 100
+                release.Start()
+                Raise(Main.DnBut, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                Assert.True(Main.Timer1.Enabled)
                 Main.tmaxbut.PerformClick()
                 Assert.False(Main.PTopBut.Visible)
             End Sub)
