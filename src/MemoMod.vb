@@ -703,7 +703,6 @@ L0:
     Public Sub loadone(ByVal openname As String, ByRef endi As Integer, ByRef rcnum As Integer, ByVal typ As Integer, ByVal ln As Integer)
         Dim e As Integer = 0
         On Error GoTo L0
-        Dim moveN As Integer = 0
 
         FileOpen(1, NetPath & openname, OpenMode.Random, , OpenShare.LockReadWrite, ln)  'change for netpath open name is only name with no directory path
         endi = Val(Format(LOF(1) / ln, "0"))

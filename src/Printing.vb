@@ -149,11 +149,8 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
     ''' </summary>
     Public Sub formatlongtext(ByRef PrintArgs As Object, ByVal rub As String, ByVal ln As Integer, _
                ByVal L As Integer, ByRef T As Integer)
-        Dim pointer As Integer = 1
         Dim lastsp As Integer
         Dim line As String
-        Dim subline As String = ""
-        Dim lrub As Integer = Len(rub)
         line = " "
 
         For lastsp = 1 To Len(rub)

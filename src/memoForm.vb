@@ -170,16 +170,14 @@ Public Class memoForm
     End Sub
     Public Sub resetlistall()
         On Error Resume Next
-        Dim DNm As Integer
         memolist.BeginUpdate()
         memolist.VirtualListSize = memoendi  'reset listview
         ' The sort runs only over array entries 1 to memoendi, by the column number held in sort.
         ' A list of one entry is left as it is.
         If memoendi > 1 Then ArraySort(memoaray0, sort, 1, memoendi)
-        DNm = memoendi
         ' This finds the memo whose record number matches RecNum, so the same memo stays selected
         ' after a sort or reload. If nothing matches, the last entry is selected.
-        For i = 1 To DNm
+        For i = 1 To memoendi
             If i = memoendi Then
                 listArayNum = i
                 listindex = listArayNum - 1
@@ -192,7 +190,7 @@ Public Class memoForm
         Next i
         ' This keeps listindex within 0 to memoendi - 1. For an empty list it ends at 0, and On
         ' Error Resume Next lets the item calls below continue.
-        If Not listindex < memoendi Then listindex = memoendi - 1     ' added
+        If Not listindex < memoendi Then listindex = memoendi - 1
         If listindex < 0 Then listindex = 0
         ' With MultiSelect off, selecting the target item leaves it as the only selection.
         ' MultiSelect is switched back on afterwards so Ctrl-click can pick several memos to
@@ -271,7 +269,6 @@ Public Class memoForm
         ' the number pad.
         If e.KeyValue < 48 Or e.KeyValue > 105 Then Exit Sub
         Dim k As Integer
-        Dim foundIndex As Integer
         Dim Testkeyfound As String
         ' Key codes 96 to 105 are the number pad digits. Subtracting 48 turns them into the
         ' characters "0" to "9", so NumPad5 (101) becomes Chr(53), which is "5". Letter and
@@ -292,7 +289,6 @@ Public Class memoForm
                 ' from the start of the text, and only once two or more keys have been typed.
                 If Strings.Left(Trim(salesCombo.Items(i).ToString) + Space(30), Len(keysfind)) = keysfind And Len(keysfind) > 1 Then
                     H = i   'found a customer
-                    foundIndex = i
                     Exit For
                 End If
                 ' Position 6 skips the five characters "NN - ", so letters are matched against the
@@ -300,7 +296,6 @@ Public Class memoForm
                 ' number taking two characters.
                 If Mid(UCase(Trim(salesCombo.Items(i).ToString)) + Space(30), 6, Len(keysfind)) = keysfind Then
                     H = i   'found a customer
-                    foundIndex = i
                     Exit For
                 End If
             Next i
@@ -387,8 +382,7 @@ Public Class memoForm
         ' The timer fires once per enable. Clicks and key releases re-enable it, and KeyDown
         ' disables it, so holding an arrow key does not refill the detail panel at every step.
         Timer1.Enabled = False
-        Dim Col As New Color
-        Col = Nothing
+        Dim Col As Color
         If memoendi > 0 Then
             listindex = memolist.FocusedItem.Index
             memoTextBox.Text = Trim(memoaray0(listindex + 1).description0)
@@ -679,7 +673,7 @@ L0:
             End If
             If k = 2 Then
                 Me.Cursor = Cursors.WaitCursor
-                Dim setupResult As Integer = PrinterSetup(PrintDocument1, True, False, System.Drawing.Printing.PaperKind.A4, 1)
+                PrinterSetup(PrintDocument1, True, False, System.Drawing.Printing.PaperKind.A4, 1)
                 Me.Cursor = Cursors.Default
             End If
         Loop While k = 2
@@ -722,9 +716,7 @@ L0:
     Public Sub Printmemo(ByVal e As Object)
         ' Print Memo screen
         On Error GoTo L0
-        Dim x As Integer
         Dim y As Integer
-        x = 5
         y = 30
         'Heading font
         PFontSize = 14
