@@ -476,7 +476,7 @@ L0:
     Public Sub LOADmemoFile(ByVal openname As String, ByRef memoEndi As Integer, ByVal ln As Integer)
         'loads memo file 1-500 or more -openname path and name of file
         'endi-how large file is in records-will come back with more when done
-        Dim fs As IO.FileStream, sr As IO.StreamReader, buffer As Char(), endi As Integer, name1 As String
+        Dim fs As IO.FileStream, sr As IO.StreamReader, buffer As Char(), endi As Integer, searched As String
         Dim e As Integer = 0
         memoEndi = 0
         On Error GoTo L0
@@ -514,9 +514,9 @@ L0:
                 If Trim(find) <> "" Then
                     ' The filter matches anywhere in the raw record text or in the sender's user
                     ' name, ignoring case. From0 indexes User0 directly, so it must be 1-50.
-                    name1 = buffer & User0(Val(Mid(buffer, 21, 2))).username0
+                    searched = buffer & User0(Val(Mid(buffer, 21, 2))).username0
 
-                    If InStr(UCase(name1), UCase(find)) = 0 Then Continue For
+                    If InStr(UCase(searched), UCase(find)) = 0 Then Continue For
                 End If
                 memoEndi = memoEndi + 1
                 ' These offsets follow the MemoRec layout: tag 1, Recnum 2-5, read 6-7, day 8-9,

@@ -33,13 +33,13 @@ Friend Module Printing
     Public Sub PrintText(ByRef PrintArgs As Object, ByRef rub As String, ByVal x As Integer, ByVal y As Integer, Optional ByVal leftalign As Boolean = True)
 
         On Error GoTo errtrap
-        Dim mFontBold As FontStyle
-        If PFontBold = True Then mFontBold = FontStyle.Bold
-        If PFontItalic = True Then mFontBold = FontStyle.Italic Or mFontBold
-        If PFontUnderline = True Then mFontBold = FontStyle.Underline Or mFontBold
+        Dim mFontStyle As FontStyle
+        If PFontBold = True Then mFontStyle = FontStyle.Bold
+        If PFontItalic = True Then mFontStyle = FontStyle.Italic Or mFontStyle
+        If PFontUnderline = True Then mFontStyle = FontStyle.Underline Or mFontStyle
         ' A size of 0 is replaced by 8 in the shared setting, so it stays 8 for later calls.
         If PFontSize = 0 Then PFontSize = 8
-        Dim mfont As New Font(PFontName, PFontSize, mFontBold)
+        Dim mfont As New Font(PFontName, PFontSize, mFontStyle)
         Dim mBrush As Brush = New SolidBrush(PForeColor)
         If leftalign Then
             PrintArgs.Graphics.DrawString(rub, mfont, mBrush, x + alinex, y + aliney)
@@ -149,13 +149,13 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
     ''' </summary>
     Public Sub formatlongtext(ByRef PrintArgs As Object, ByVal rub As String, ByVal ln As Integer, _
                ByVal L As Integer, ByRef T As Integer)
-        Dim lastsp As Integer
+        Dim charpos As Integer
         Dim line As String
         line = " "
 
-        For lastsp = 1 To Len(rub)
+        For charpos = 1 To Len(rub)
 
-            If Mid(rub, lastsp, 1) = Chr(10) Or Mid(rub, lastsp, 1) = Chr(13) Then
+            If Mid(rub, charpos, 1) = Chr(10) Or Mid(rub, charpos, 1) = Chr(13) Then
                 T += 15
                 PrintText(PrintArgs, Trim(line), L, T)
                 line = " "
@@ -165,7 +165,7 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
             ' Past ln - 15 the line breaks at the next space. Past ln + 30 it breaks mid-word, and
             ' the next line starts with "-".
             If TextWidth(PrintArgs, line) > (ln - 15) Then
-                If Mid(rub, lastsp, 1) = " " Then
+                If Mid(rub, charpos, 1) = " " Then
                     T += 15
                     PrintText(PrintArgs, Trim(line), L, T)
                     line = " "
@@ -178,7 +178,7 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
             End If
 
 
-            line = line & Mid(rub, lastsp, 1)
+            line = line & Mid(rub, charpos, 1)
 
         Next
 
@@ -274,9 +274,9 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
                            Optional ByVal redusesize As Integer = 0)
         Dim stextlen As Integer
         Dim stextleft As Integer
-        Dim newfont As Integer
+        Dim savedsize As Integer
 
-        newfont = PFontSize
+        savedsize = PFontSize
         stextleft = Lend - Lstart
         stextlen = TextWidth(e, text)
         If stextlen > stextleft Then
@@ -286,7 +286,7 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
         stextlen = Lstart + CInt((stextleft - stextlen) / 2)
         PrintText(e, text, stextlen, Tdown)
 
-        PFontSize = newfont
+        PFontSize = savedsize
 
     End Sub
 

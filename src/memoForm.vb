@@ -269,12 +269,12 @@ Public Class memoForm
         ' the number pad.
         If e.KeyValue < 48 Or e.KeyValue > 105 Then Exit Sub
         Dim k As Integer
-        Dim Testkeyfound As String
+        Dim keychar As String
         ' Key codes 96 to 105 are the number pad digits. Subtracting 48 turns them into the
         ' characters "0" to "9", so NumPad5 (101) becomes Chr(53), which is "5". Letter and
         ' top-row digit codes are already their own characters.
-        If e.KeyValue > 95 Then Testkeyfound = Chr(e.KeyValue - 48) Else Testkeyfound = Chr(e.KeyCode) ' numeric Pad Keys on Num lock is off
-        keysfind = keysfind + Testkeyfound
+        If e.KeyValue > 95 Then keychar = Chr(e.KeyValue - 48) Else keychar = Chr(e.KeyCode) ' numeric Pad Keys on Num lock is off
+        keysfind = keysfind + keychar
         ' Suppressing the key stops the combo's own first-letter selection from moving the list
         ' away from what this search picks.
         e.SuppressKeyPress = True          'ignore no find
@@ -302,7 +302,7 @@ Public Class memoForm
             ' If a longer search string finds nothing, the search restarts once from the last key
             ' alone. k stops it from restarting a second time.
             If H = -1 And k = 0 And Len(keysfind) > 1 Then
-                keysfind = Testkeyfound
+                keysfind = keychar
                 k = 1
                 Beep()
             Else
@@ -881,16 +881,16 @@ L1:
         On Error Resume Next
         'Creates a blank letterhead file if it is not present already is a new letterhead
         'is required the user must load the pinsetup file before hand.
-        Dim zzz As System.IO.FileInfo = New System.IO.FileInfo(NetPath & "lhead-" & computer & ".fil")
+        Dim lheadFile As System.IO.FileInfo = New System.IO.FileInfo(NetPath & "lhead-" & computer & ".fil")
         ' A computer without its own letterhead gets copies of the default letterhead files, and
         ' its setup is pointed at letterhead 1.
-        If Not zzz.Exists Then
+        If Not lheadFile.Exists Then
             loadone("pinSetup" & computer & ".fil", 0, 1, 26, pinsetupln)
             pinSetup0.letterheadnum0 = "1"           ' Setup Letter head 1 
             FileCopy(NetPath + "lhead1.fil", NetPath & "lhead-" & computer & ".fil") ' LOADS DEF NAMES AND N WORDING
             FileCopy(NetPath + "lheadpic.bmp", NetPath & "lheadpic" & computer & ".bmp")   ' LOADS DEF Lheadpic for this computer
             FileCopy(NetPath + "lheadpic.jpg", NetPath & "lheadpic" & computer & ".jpg")   ' LOADS DEF Lheadpic for this computer
-            zzz = Nothing
+            lheadFile = Nothing
             saveone("pinSetup" & computer & ".fil", 0, 1, 26, pinsetupln)
         End If
         ' LOADS LETTER HEAD from LETTER HEAD DISC FILE.
