@@ -83,10 +83,9 @@ L0:
             e = e + 1
             If e = 6 Then
                 Dim a As String = openname & " is " & Err.Description & " - " & Str(Err.Number)
-                ' OkCancel (1) plus YesNo (4) gives style 5, which is RetryCancel, so the box
-                ' offers Retry and Cancel. Retry resets the counter and re-runs the failing
-                ' statement. Cancel falls through to the close-and-report path below.
-                If MsgBox(a, MsgBoxStyle.OkCancel + MsgBoxStyle.YesNo + MsgBoxStyle.SystemModal, Title:="File locked") = MsgBoxResult.Retry Then
+                ' Retry resets the counter and re-runs the failing statement. Cancel falls
+                ' through to the close-and-report path below.
+                If MsgBox(a, MsgBoxStyle.RetryCancel + MsgBoxStyle.SystemModal, Title:="File locked") = MsgBoxResult.Retry Then
                     e = 0
                     Resume
                 End If
@@ -455,7 +454,7 @@ L0:
             e = e + 1
             If e = 6 Then
                 Dim a As String = memoPath & openname & " is " & Err.Description & " - " & Str(Err.Number)
-                If MsgBox(a, MsgBoxStyle.OkCancel + MsgBoxStyle.YesNo + MsgBoxStyle.SystemModal, Title:="File locked") = MsgBoxResult.Retry Then
+                If MsgBox(a, MsgBoxStyle.RetryCancel + MsgBoxStyle.SystemModal, Title:="File locked") = MsgBoxResult.Retry Then
                     e = 0
                     Resume
                 End If
@@ -550,7 +549,7 @@ L0:
             ' This file allows three silent retries; the fourth failure asks the user.
             If e = 4 Then
                 Dim a As String = memoPath & openname & " is " & Err.Description & " - " & Str(Err.Number)
-                If MsgBox(a, MsgBoxStyle.OkCancel + MsgBoxStyle.YesNo + MsgBoxStyle.SystemModal, Title:="File locked") = MsgBoxResult.Retry Then
+                If MsgBox(a, MsgBoxStyle.RetryCancel + MsgBoxStyle.SystemModal, Title:="File locked") = MsgBoxResult.Retry Then
                     e = 0
                     Resume
                 End If
@@ -683,7 +682,7 @@ L0:
             e = e + 1
             If e = 6 Then
                 Dim a As String = openname & " is " & Err.Description & " - " & Str(Err.Number)
-                If MsgBox(a, MsgBoxStyle.OkCancel + MsgBoxStyle.YesNo + MsgBoxStyle.SystemModal, Title:="File locked") = MsgBoxResult.Retry Then
+                If MsgBox(a, MsgBoxStyle.RetryCancel + MsgBoxStyle.SystemModal, Title:="File locked") = MsgBoxResult.Retry Then
                     e = 0
                     Resume
                 End If
@@ -720,7 +719,7 @@ L0:
             If e = 4 Then
                 Dim a As String
                 a = openname & " is  READ ONLY! " & Err.Description & " - " & Str(Err.Number)
-                If MsgBox(a, MsgBoxStyle.OkCancel + MsgBoxStyle.YesNo + MsgBoxStyle.SystemModal, Title:="File locked") = MsgBoxResult.Retry Then
+                If MsgBox(a, MsgBoxStyle.RetryCancel + MsgBoxStyle.SystemModal, Title:="File locked") = MsgBoxResult.Retry Then
                     e = 0
                     Resume
                 End If
@@ -755,7 +754,7 @@ L0:
             e = e + 1
             If e = 4 Then
                 Dim a As String = openname & " is " & Err.Description & " - " & Str(Err.Number)
-                If MsgBox(a, MsgBoxStyle.OkCancel + MsgBoxStyle.YesNo + MsgBoxStyle.SystemModal, Title:="File locked") = MsgBoxResult.Retry Then
+                If MsgBox(a, MsgBoxStyle.RetryCancel + MsgBoxStyle.SystemModal, Title:="File locked") = MsgBoxResult.Retry Then
                     e = 0
                     Resume
                 End If
@@ -794,7 +793,7 @@ L0:
             e = e + 1
             If e = 4 Then
                 Dim a As String = openname & " is " & Err.Description & " - " & Str(Err.Number)
-                If MsgBox(a, MsgBoxStyle.OkCancel + MsgBoxStyle.YesNo + MsgBoxStyle.SystemModal, Title:="File locked") = MsgBoxResult.Retry Then
+                If MsgBox(a, MsgBoxStyle.RetryCancel + MsgBoxStyle.SystemModal, Title:="File locked") = MsgBoxResult.Retry Then
                     e = 0
                     Resume
                 End If

@@ -267,13 +267,13 @@ Public Class memoForm
         End If
         ' Only codes 48 to 105 take part in the search. That covers the digits, the letters and
         ' the number pad.
-        If e.KeyValue < 48 Or e.KeyValue > 105 Then Exit Sub
+        If e.KeyValue < Keys.D0 Or e.KeyValue > Keys.NumPad9 Then Exit Sub
         Dim k As Integer
         Dim keychar As String
         ' Key codes 96 to 105 are the number pad digits. Subtracting 48 turns them into the
         ' characters "0" to "9", so NumPad5 (101) becomes Chr(53), which is "5". Letter and
         ' top-row digit codes are already their own characters.
-        If e.KeyValue > 95 Then keychar = Chr(e.KeyValue - 48) Else keychar = Chr(e.KeyCode) ' numeric Pad Keys on Num lock is off
+        If e.KeyValue >= Keys.NumPad0 Then keychar = Chr(e.KeyValue - 48) Else keychar = Chr(e.KeyCode) ' numeric Pad Keys on Num lock is off
         keysfind = keysfind + keychar
         ' Suppressing the key stops the combo's own first-letter selection from moving the list
         ' away from what this search picks.
@@ -427,11 +427,11 @@ L0:
                 memolist.Focus()
                 listindex = memolist.FocusedItem.Index
                 If memolist.FocusedItem.Selected = False Then
-                    MsgBox("The Last Memo Clicked was not Highlighted with Focus." & Chr(13) & "Please Click on a Highlighted memo Even if it looks ok.", 0 + 16, "Memo list ")
+                    MsgBox("The Last Memo Clicked was not Highlighted with Focus." & Chr(13) & "Please Click on a Highlighted memo Even if it looks ok.", MsgBoxStyle.Critical, "Memo list ")
                     Exit Sub
                 End If
                 If memolist.SelectedIndices.Count > 1 Then
-                    MsgBox("More than one Memo was selected", 0 + 48)  'remove if other readitem is needed
+                    MsgBox("More than one Memo was selected", MsgBoxStyle.Exclamation)  'remove if other readitem is needed
                     Exit Sub
                 End If
                 listArayNum = listindex + 1
@@ -522,11 +522,11 @@ L0:
         listindex = memolist.FocusedItem.Index
         If memolist.FocusedItem.Selected = False Then
             MsgBox("The Last Memo Clicked was not Highlighted with Focus." & Chr(13) & _
-                   "Please Click on a Highlighted memo Even if it looks ok.", 0 + 16, "Memo list ")
+                   "Please Click on a Highlighted memo Even if it looks ok.", MsgBoxStyle.Critical, "Memo list ")
             Exit Sub
         End If
         If memolist.SelectedIndices.Count > 1 Then
-            MsgBox("More than one Memo was selected", 0 + 48)
+            MsgBox("More than one Memo was selected", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
         ' Only one can be changed at a time
@@ -560,11 +560,11 @@ L0:
         If memolist.Items.Count < 1 Then Beep() : Exit Sub
         If memolist.FocusedItem.Selected = False Then
             MsgBox("The Last Contact Clicked was not Highlighted with Focus." & Chr(13) & _
-                   "Please Click on a Highlighted memo Even if it looks ok.", 0 + 16, "Memo list ")
+                   "Please Click on a Highlighted memo Even if it looks ok.", MsgBoxStyle.Critical, "Memo list ")
             Exit Sub
         End If
         If memolist.SelectedIndices.Count > 1 Then       'if more than one is selected then ask to confirm
-            If MsgBox("More than one Contact was selected is this ok to delete all.", 1 + 16 + 32) = 2 Then Exit Sub
+            If MsgBox("More than one Contact was selected is this ok to delete all.", MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question) = MsgBoxResult.Cancel Then Exit Sub
         End If
         ' One or more items may be deleted / removed in this way:
         For Each i In memolist.SelectedIndices      'this line after 'for' sets the loop to  'for all indices selected'.
@@ -590,11 +590,11 @@ L0:
         listindex = memolist.FocusedItem.Index
         If memolist.FocusedItem.Selected = False Then
             MsgBox("The Last Memo Clicked was not Highlighted with Focus." & Chr(13) _
-                   & "Please Click on a Highlighted memo Even if it looks ok.", 0 + 16, "Memo list ")
+                   & "Please Click on a Highlighted memo Even if it looks ok.", MsgBoxStyle.Critical, "Memo list ")
             Exit Sub
         End If
         If memolist.SelectedIndices.Count > 1 Then       'if more than one is selected then dispay notice to this effect
-            MsgBox("More than one Memo was selected", 0 + 48)     'remove if other readitem is needed
+            MsgBox("More than one Memo was selected", MsgBoxStyle.Exclamation)     'remove if other readitem is needed
             Exit Sub
         End If
         ' Only one can be changed at a time
