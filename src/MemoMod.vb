@@ -47,7 +47,7 @@ Module MemoMod
         endi = 1 'so on bad load will still catch record 1
         FileOpen(1, openname, OpenMode.Random, OpenAccess.ReadWrite, OpenShare.LockReadWrite, ln)
         ' The record count is the file length over ln, rounded; e.g. 3500 bytes / 70 = 50.
-        endi = CInt(Format((LOF(1) / ln), "0"))
+        endi = CInt(Format(LOF(1) / ln, "0"))
         If typ = 4 Then
             ' An empty file is seeded with 50 blank users numbered "01" to "50". endi stays 0
             ' afterwards, so nothing is read back; User0 already holds the blanks.
@@ -409,7 +409,7 @@ L0:
                 rcnum = 1
             Else
                 fs1 = New IO.FileStream(memoPath & openname, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite, ln)
-                endi = Val(fs1.Length) / ln
+                endi = fs1.Length / ln
                 sr0 = New IO.StreamReader(fs1)
                 ReDim buffer(ln)
                 rcnum = 0
@@ -489,7 +489,7 @@ L0:
         ' the file, and it gives the record count. The records are then read through a shared
         ' stream.
         FileOpen(2, memoPath & openname, OpenMode.Random, , OpenShare.LockReadWrite, ln)
-        endi = CInt(Format((LOF(2) / ln), "0"))
+        endi = CInt(Format(LOF(2) / ln, "0"))
         If endi = 0 Then
             ReDim memoaray0(500)
             FileClose(2) : Exit Sub
@@ -497,7 +497,7 @@ L0:
         FileClose(2)
         endi = 1
         fs = New IO.FileStream(memoPath & openname, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite, ln)
-        endi = Val(fs.Length) / ln
+        endi = fs.Length / ln
         ' There are 100 spare entries above the loaded count. Entries fill from index 1 and index
         ' 0 stays unused; e.g. 320 records on file gives memoaray0(0 To 420).
         ReDim memoaray0(endi + 100)

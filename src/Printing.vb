@@ -1,9 +1,5 @@
 Imports System.Drawing.Printing
-Imports System.Windows.Forms
-Imports System.Drawing.Text
-Imports System.Runtime.InteropServices
 Imports System.Drawing.Drawing2D
-Imports System.Drawing.Imaging
 
 ' Printing methods that replace the Printer methods no longer supported by vb.net
 Friend Module Printing

@@ -106,7 +106,7 @@ Public Class memoForm
         'memo text box hieght    memofile number   compsetup file    memotexthieght0 data
         loadone("MuSetup" & computer & ".fil", 0, 1, 7, compsetupln)
         ' A saved panel height of 20 or less is ignored and the designer height of 200 is kept.
-        If Val(CompSetup0.memotexthieght0) > 20 Then textPanel.Height = ((Val(CompSetup0.memotexthieght0)))
+        If Val(CompSetup0.memotexthieght0) > 20 Then textPanel.Height = Val(CompSetup0.memotexthieght0)
         LOADHEAD()             ' Load letter head data from the Letter head file.
         ' At least 250 pixels of form height stay clear of the text panel for the list and the
         ' button bars.
@@ -151,7 +151,7 @@ Public Class memoForm
         Else
             e.Item.BackColor = Color.FromArgb(243, 255, 233)
         End If
-        If Val(memoaray0(e.ItemIndex + 1).read0) = "1" Then
+        If Val(memoaray0(e.ItemIndex + 1).read0) = 1 Then
             e.Item.SubItems.Add("Yes")
         Else
             e.Item.SubItems.Add("No")
@@ -258,7 +258,7 @@ Public Class memoForm
             ' The selection is set again after the reload so the combo keeps showing the chosen
             ' user.
             salesCombo.SelectedIndex = usernum - 1    ' restores name in box else it used logic of enter.
-            SelectNextControl(CType(sender, Control), True, True, True, True)
+            SelectNextControl(sender, True, True, True, True)
             Exit Sub
         End If
         If e.KeyData = Keys.Space Then
@@ -386,8 +386,8 @@ Public Class memoForm
         If memoendi > 0 Then
             listindex = memolist.FocusedItem.Index
             memoTextBox.Text = Trim(memoaray0(listindex + 1).description0)
-            dateL.Text = (Trim(memoaray0(listindex + 1).day0) & "-" & Trim(memoaray0(listindex + 1).Month0) & "-" _
-            & Trim(memoaray0(listindex + 1).year0) & " | " & Trim(memoaray0(listindex + 1).time0))
+            dateL.Text = Trim(memoaray0(listindex + 1).day0) & "-" & Trim(memoaray0(listindex + 1).Month0) & "-" _
+            & Trim(memoaray0(listindex + 1).year0) & " | " & Trim(memoaray0(listindex + 1).time0)
             FromL.Text = Trim(User0(Val(memoaray0(listindex + 1).From0)).username0)
             TypeL.Text = Trim(typef(memoaray0(listindex + 1).memotype0))
             UrgentL.Text = Trim(urgentF(memoaray0(listindex + 1).urgent0))
@@ -491,7 +491,7 @@ L0:
         If memoNewForm.typeCombo.SelectedIndex = -1 Then memoNewForm.typeCombo.SelectedIndex = 0
         If memoNewForm.urgentCombo.SelectedIndex = -1 Then memoNewForm.urgentCombo.SelectedIndex = 0
         ' Hours and minutes are padded to two digits. For example, 9:5 becomes "09:05".
-        memoNewForm.TimeBox.Text = (Strings.Right("0" & DateTime.Now.TimeOfDay.Hours, 2) & ":" & Strings.Right("0" & DateTime.Now.TimeOfDay.Minutes, 2))
+        memoNewForm.TimeBox.Text = Strings.Right("0" & DateTime.Now.TimeOfDay.Hours, 2) & ":" & Strings.Right("0" & DateTime.Now.TimeOfDay.Minutes, 2)
         memoNewForm.dayBox.Text = dateday0
         memoNewForm.monthBox.Text = datemonth0
         memoNewForm.yearBox.Text = dateyear0
@@ -616,7 +616,7 @@ L0:
         ' The combos are seeded only when they have no selection yet.
         If memoNewForm.typeCombo.SelectedIndex = -1 Then memoNewForm.typeCombo.SelectedIndex = Val(memorec0.memotype0)
         If memoNewForm.urgentCombo.SelectedIndex = -1 Then memoNewForm.urgentCombo.SelectedIndex = Val(memorec0.urgent0)
-        memoNewForm.TimeBox.Text = (Strings.Right("0" & DateTime.Now.TimeOfDay.Hours, 2) & ":" & Strings.Right("0" & DateTime.Now.TimeOfDay.Minutes, 2))
+        memoNewForm.TimeBox.Text = Strings.Right("0" & DateTime.Now.TimeOfDay.Hours, 2) & ":" & Strings.Right("0" & DateTime.Now.TimeOfDay.Minutes, 2)
         memoNewForm.dayBox.Text = dateday0
         memoNewForm.monthBox.Text = datemonth0
         memoNewForm.yearBox.Text = dateyear0
