@@ -127,13 +127,19 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
     ''' Measures with the regular style only. Bold, italic and underline settings are not applied.
     ''' </summary>
     Public Function TextWidth(ByRef PrintArgs As Object, ByRef rub As String) As Single
+        Return MeasureText(PrintArgs, rub).Width
+    End Function
 
+    ''' <summary>
+    ''' Measures on the page's graphics when printing, otherwise on a screen control's graphics.
+    ''' </summary>
+    Private Function MeasureText(ByRef PrintArgs As Object, ByRef rub As String) As SizeF
         Using mfont As New Font(PFontName, PFontSize)
             If TypeOf PrintArgs Is PrintPageEventArgs Then
-                Return PrintArgs.Graphics.MeasureString(rub, mfont).Width
+                Return PrintArgs.Graphics.MeasureString(rub, mfont)
             Else
                 Using ctrl = New Control, g = ctrl.CreateGraphics()
-                    Return g.MeasureString(rub, mfont).Width
+                    Return g.MeasureString(rub, mfont)
                 End Using
             End If
         End Using
@@ -248,16 +254,7 @@ errtrap:    MsgBox("An error printing text happened, It may be a font is missing
     End Function
 
     Public Function TextHeight(ByRef PrintArgs As Object, ByRef rub As String) As Single
-
-        Using mfont As New Font(PFontName, PFontSize)
-            If TypeOf PrintArgs Is PrintPageEventArgs Then
-                Return PrintArgs.Graphics.MeasureString(rub, mfont).Height
-            Else
-                Using ctrl = New Control, g = ctrl.CreateGraphics()
-                    Return g.MeasureString(rub, mfont).Height
-                End Using
-            End If
-        End Using
+        Return MeasureText(PrintArgs, rub).Height
     End Function
 
     ''' <summary>
